@@ -19,7 +19,7 @@ internal class ReportsService : IReportsService
 
     public string GetReport(string reportPath)
     {
-        string decodedString = reportPath;
+        string decodedString = Uri.UnescapeDataString(reportPath);
 
         if (!decodedString.EndsWith(".swr"))
         {
@@ -149,6 +149,10 @@ internal class ReportsService : IReportsService
 
 
             }
+        }
+        else if (GetReportDataFromName(projectName, true) != null)
+        {
+            return null;
         }
 
         // Save the zip
