@@ -5,6 +5,7 @@ Friend Module LogLevelExtensions
     ''' <summary>
     ''' Returns the localized resource name for a log level.
     ''' </summary>
+    <Runtime.CompilerServices.Extension()>
     Public Function DisplayName(ByVal value As LogLevel) As String
         Select Case value
             Case LogLevel.Trace

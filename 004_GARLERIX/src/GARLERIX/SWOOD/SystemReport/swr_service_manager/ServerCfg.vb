@@ -375,7 +375,7 @@ Public Class ServerCfg
     Private Function CheckPortIsOpen() As Boolean
         Try
 
-            Dim firewall As INetFwPolicy2 = CType(Activator.CreateInstance(Type.GetTypeFromProgID("HNetCfg.FwPolicy2")), INetFwPolicy2)
+            Dim firewall As INetFwPolicy2 = CType(CreateObject("HNetCfg.FwPolicy2"), INetFwPolicy2)
 
             Dim rules As INetFwRules = firewall.Rules
 
