@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # Builds every part (Backend.slnx) and runs all the tests: the .NET ones with dotnet test, the net48
-# ones with xunit's console runner under Mono and Xvfb. The last line sums them up.
+# ones with xunit's console runner under Mono and Xvfb, the service manager's with the server published
+# beside it and the stand-ins of stubs/ on PATH. The last line sums them up.
 set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
@@ -8,7 +9,10 @@ log=$(mktemp)
 status=0
 dotnet build Backend.slnx -nologo -v q -clp:ErrorsOnly || exit 1
 dotnet test Backend.slnx --no-build -nologo 2>&1 | tee -a "$log" || status=1
-xunit=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+dotnet publish 003_systemreportservice/src -nologo -v q -clp:ErrorsOnly -o tests/ServiceManager.Tests/bin/Debug/net48 \
+  --use-current-runtime --self-contained false -p:PublishSingleFile=true || exit 1
+export PATH="$PWD/stubs:$PATH"
+xunit=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 for tests in tests/ServiceManager.Tests/bin/Debug/net48/ServiceManager.Tests.dll; do
   xvfb-run -a mono "$xunit" "$tests" 2>&1 | tee -a "$log" || status=1
 done
