@@ -45,18 +45,22 @@ Friend Module Tool
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick,
             Sub()
+                ' Folders are listed as their nodes expand: until the whole path is there, try again.
                 Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Browse For Folder")
                 If dialog Is Nothing Then Return
-                timer.Stop()
                 Dim tree = dialog.Controls.OfType(Of TreeView).Single()
                 Dim node = tree.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "My Computer")
                 node.Expand()
-                node = node.Nodes.Cast(Of TreeNode).Single(Function(n) "/".Equals(n.Tag))
+                node = node.Nodes.Cast(Of TreeNode).FirstOrDefault(Function(n) "/".Equals(n.Tag))
                 For Each part In folder.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
+                    If node Is Nothing Then Return
                     node.Expand()
-                    node = node.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = part)
+                    node = node.Nodes.Cast(Of TreeNode).FirstOrDefault(Function(n) n.Text = part)
                 Next
+                If node Is Nothing Then Return
                 tree.SelectedNode = node
+                If tree.SelectedNode IsNot node Then Return
+                timer.Stop()
                 dialog.Controls.OfType(Of Button).Single(Function(b) b.Text = "OK").PerformClick()
             End Sub
         timer.Start()
