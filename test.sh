@@ -13,7 +13,7 @@ dotnet publish 003_systemreportservice/src -nologo -v q -clp:ErrorsOnly -o tests
   --use-current-runtime --self-contained false -p:PublishSingleFile=true || exit 1
 export PATH="$PWD/stubs:$PATH"
 xunit=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
-for tests in tests/ServiceManager.Tests/bin/Debug/net48/ServiceManager.Tests.dll; do
+for tests in tests/ServiceManager.Tests/bin/Debug/net48/ServiceManager.Tests.dll tests/AxCalroRix.Tests/bin/Debug/net48/AxCalroRix.Tests.dll; do
   xvfb-run -a mono "$xunit" "$tests" 2>&1 | tee -a "$log" || status=1
 done
 passed=$(grep -oE 'Passed: +[0-9]+' "$log" | awk '{s+=$2} END {print s+0}')

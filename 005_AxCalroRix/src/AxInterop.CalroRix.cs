@@ -168,6 +168,19 @@ namespace AxCalroRix
 		}
 	}
 
+	public delegate void _IEFIVue2DEvents_MouseDownEventHandler(object sender, _IEFIVue2DEvents_MouseDownEvent e);
+	public delegate void _IEFIVue2DEvents_PlusProcheEventHandler(object sender, _IEFIVue2DEvents_PlusProcheEvent e);
+	public delegate void _IEFIVue2DEvents_MouseMoveEventHandler(object sender, _IEFIVue2DEvents_MouseMoveEvent e);
+	public delegate void _IEFIVue2DEvents_MouseUpEventHandler(object sender, _IEFIVue2DEvents_MouseUpEvent e);
+	public delegate void _IEFIVue2DEvents_MouseSelectionEventHandler(object sender, _IEFIVue2DEvents_MouseSelectionEvent e);
+	public delegate void _IEFIVue2DEvents_MouseOnEventHandler(object sender, _IEFIVue2DEvents_MouseOnEvent e);
+	public delegate void _IEFIVue2DEvents_MouseSelectionDblClickEventHandler(object sender, _IEFIVue2DEvents_MouseSelectionDblClickEvent e);
+	public delegate void _IEFIVue2DEvents_MouseSelection2EventHandler(object sender, _IEFIVue2DEvents_MouseSelection2Event e);
+	public delegate void _IEFIVue2DEvents_WindowSelectionEventHandler(object sender, _IEFIVue2DEvents_WindowSelectionEvent e);
+	public delegate void _IEFIVue2DEvents_MouseOn2EventHandler(object sender, _IEFIVue2DEvents_MouseOn2Event e);
+	public delegate void _IEFIVue2DEvents_KeyDownEventHandler(object sender, _IEFIVue2DEvents_KeyDownEvent e);
+	public delegate void _IEFIVue2DEvents_KeyUpEventHandler(object sender, _IEFIVue2DEvents_KeyUpEvent e);
+
 	/// <summary>
 	/// Without a generated class interface, COM sees only the event interface this class
 	/// implements, so the control can call only those methods.

@@ -94,6 +94,13 @@ namespace AxCalroRix
     }
   }
 
+  public delegate void _IEFIVue3DEvents_MouseDownEventHandler(object sender, _IEFIVue3DEvents_MouseDownEvent e);
+  public delegate void _IEFIVue3DEvents_MouseMoveEventHandler(object sender, _IEFIVue3DEvents_MouseMoveEvent e);
+  public delegate void _IEFIVue3DEvents_MouseSelectionEventHandler(object sender, _IEFIVue3DEvents_MouseSelectionEvent e);
+  public delegate void _IEFIVue3DEvents_MouseOnEventHandler(object sender, _IEFIVue3DEvents_MouseOnEvent e);
+  public delegate void _IEFIVue3DEvents_MouseUpEventHandler(object sender, _IEFIVue3DEvents_MouseUpEvent e);
+  public delegate void _IEFIVue3DEvents_WindowSelectionEventHandler(object sender, _IEFIVue3DEvents_WindowSelectionEvent e);
+
   /// <summary>
   /// ClassInterfaceType.None exposes no class interface to COM, so the viewer reaches this sink
   /// only through _IEFIVue3DEvents. Each member must keep that interface's signature.
