@@ -83,6 +83,10 @@ Public Class ServerControlTests
                 Assert.Null(Answer(port, "/api/info/version", seconds:=1))
 
                 ClickTrayItem(window, "QUIT")
+                ' Application.Exit posted a quit message: take it here, before another test's dialog does.
+                Application.DoEvents()
+
+                Assert.False(window.Visible)
 
                 Assert.Null(Answer(newPort, "/api/info/version", seconds:=1))
             Finally
