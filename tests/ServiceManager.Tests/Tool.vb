@@ -1,5 +1,3 @@
-Imports Microsoft.Extensions.Logging
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
