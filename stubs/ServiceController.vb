@@ -51,12 +51,12 @@ Namespace System.ServiceProcess
             End Get
         End Property
 
-        Private Function RunningProcess() As Process
+        Private Function RunningProcess() As Diagnostics.Process
             If Not File.Exists(PidFile) Then
                 Return Nothing
             End If
             Try
-                Dim proc = Process.GetProcessById(CInt(File.ReadAllText(PidFile)))
+                Dim proc = Diagnostics.Process.GetProcessById(CInt(File.ReadAllText(PidFile)))
                 Return If(proc.HasExited, Nothing, proc)
             Catch ex As ArgumentException
                 Return Nothing
@@ -80,7 +80,7 @@ Namespace System.ServiceProcess
                 .UseShellExecute = False,
                 .WorkingDirectory = Path.GetDirectoryName(program)
             }
-            File.WriteAllText(PidFile, Process.Start(psi).Id.ToString())
+            File.WriteAllText(PidFile, Diagnostics.Process.Start(psi).Id.ToString())
         End Sub
 
         Public Sub [Stop]()

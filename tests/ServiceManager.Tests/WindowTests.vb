@@ -115,6 +115,36 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub UrlLinkAndReportsFolderAreHandedToXdgOpen()
+        Dim bin = NewFolder()
+        Dim record = Path.Combine(bin, "opened")
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), $"#!/bin/sh{vbLf}echo ""$1"" >> '{record}'{vbLf}")
+        Diagnostics.Process.Start("chmod", $"+x ""{Path.Combine(bin, "xdg-open")}""").WaitForExit()
+        Dim searchPath = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & searchPath)
+        Try
+            Dim reports = NewFolder()
+            WriteSettings(4715, reports)
+            Using window = OpenWindow()
+                window.Show()
+                Dim onLinkClicked = GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                onLinkClicked.Invoke(window.link_label_url, {New LinkLabelLinkClickedEventArgs(window.link_label_url.Links(0))})
+                Dim onClick = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                onClick.Invoke(window.value_reports_folder, {EventArgs.Empty})
+
+                Dim deadline = Date.Now.AddSeconds(10)
+                While Not (File.Exists(record) AndAlso File.ReadAllLines(record).Length = 2) AndAlso Date.Now < deadline
+                    Threading.Thread.Sleep(100)
+                End While
+                Assert.Equal({"http://localhost:4715", reports}, File.ReadAllLines(record).OrderBy(Function(l) l.StartsWith("/")))
+                Assert.True(window.Visible)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TrayMenuHoldsFiveItemsAndConfigureShowsTheWindow()
         WriteSettings(4714, NewFolder())
         Using window = OpenWindow()
