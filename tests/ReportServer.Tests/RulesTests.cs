@@ -83,6 +83,10 @@ public class RulesTests
         Assert.False(settings.TryCreateSettings("a.json", new JsonObject(), out var message));
         Assert.Equal("Settings `a.json` already exists", message);
         Assert.Null(settings.GetSettingsByName("b"));
+
+        Assert.True(settings.TryCreateSettings("app.v1", new JsonObject { ["v"] = 2 }, out _));
+        Assert.Equal(2, (int)settings.GetSettingsByName("app.v1")["v"]!);
+        Assert.False(settings.TryCreateSettings("app.v1", new JsonObject(), out _));
     }
 
     private static FileLogger Logger(string logs, string level)

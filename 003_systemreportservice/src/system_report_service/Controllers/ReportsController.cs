@@ -106,7 +106,8 @@ namespace system_report_service.Controllers
             if (Path.GetExtension(file.FileName) != EXTENSION)
                 return BadRequest(new JsonObject() { { "error", "Invalid file extension. Only '.swrz' files are allowed." } });
 
-            // The service returns null when the report exists and overwrite is not set.
+            // The service returns null when the report exists and overwrite is not set, or when
+            // an older report could not be disabled.
             // Directory.Exists(null) is false, which leads to the 304 response.
             var reportPath = _reportSrv.TryCreateReport(file, projectName, overwrite);
 

@@ -63,7 +63,7 @@ namespace system_report_service.Controllers
             else
             {
                 // Every failure, including a bad name, null data or an exception, is reported as
-                // 409. The message may be empty.
+                // 409.
                 return StatusCode(StatusCodes.Status409Conflict, errorMessage);
             }
         }

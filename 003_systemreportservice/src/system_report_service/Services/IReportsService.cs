@@ -59,7 +59,7 @@ namespace system_report_service.Services
         /// <param name="projectName">Name of the project linked to the report</param>
         /// <param name="overwrite">When the report already exists, overwrite if set</param>
         /// <returns>If the report has been correctly created, the path to the report directory.<br/>
-        /// Otherwise, if a report with the same project name already exist, null.
+        /// Otherwise, if a report with the same project name already exist and is not replaced, null.
         /// </returns>
         /// <exception cref="InvalidFileSignatureException"></exception>
         public string TryCreateReport(IFormFile file, string projectName, bool overwrite);

@@ -63,7 +63,7 @@ internal class ReportsService : IReportsService
         }
 
         return enabled == null
-            ? reportsData.Find(rd => rd.Enabled && rd.Name == reportName)
+            ? reportsData.Find(rd => rd.Name == reportName)
             : reportsData.Find(rd => rd.Enabled == enabled && rd.Name == reportName);
     }
 
@@ -121,7 +121,7 @@ internal class ReportsService : IReportsService
         if (!Directory.Exists(uploadDir))
             Directory.CreateDirectory(uploadDir);
 
-        string fileName = System.DateTime.Now.ToString("yyyyMMdd-hhmmss_") + projectName;
+        string fileName = System.DateTime.Now.ToString("yyyyMMdd-HHmmss_") + projectName;
 
         if (overwrite)
         {
@@ -141,9 +141,10 @@ internal class ReportsService : IReportsService
                     {
                         System.IO.Directory.Move(prevPath, newPath);
                     }
-                    catch (Exception)
+                    catch (Exception ex)
                     {
-
+                        _logger.LogError(ex.Message);
+                        return null;
                     }
                 }
 

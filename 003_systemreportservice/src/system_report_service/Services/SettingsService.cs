@@ -31,9 +31,8 @@ namespace system_report_service.Services
             }
 
             // The lookup compares file names exactly, so "a" and "a.json" both resolve to
-            // "a.json". Any earlier extension on the key is replaced: "a.txt" also resolves to
-            // "a.json".
-            string filename = Path.ChangeExtension(key, "json");
+            // "a.json". Any other dot stays in the name: "a.txt" resolves to "a.txt.json".
+            string filename = key.EndsWith(".json") ? key : key + ".json";
             // Find returns a default SettingsFileInfo when nothing matches, whose Path is null, so
             // the check below covers the not-found case.
             var settingsFileInfo = settings.Find(sfi => sfi.Name == filename);
@@ -74,9 +73,8 @@ namespace system_report_service.Services
                     Directory.CreateDirectory(settingsFilderPath);
                 }
 
-                // Unlike the lookup, the key is used as typed plus ".json". A key "a.txt" is
-                // written as "a.txt.json", while the lookup for "a.txt" looks for "a.json".
-                string settingsFilepath = Path.Combine(settingsFilderPath, key + ".json");
+                // The file is named as the lookup names it, so "a.txt" is written as "a.txt.json".
+                string settingsFilepath = Path.Combine(settingsFilderPath, key.EndsWith(".json") ? key : key + ".json");
                 // The separator is trimmed so this path matches the form returned by
                 // GetDirectoryName below.
                 string settingsFolderFullPath = Path.TrimEndingDirectorySeparator(Path.GetFullPath(settingsFilderPath));
@@ -90,11 +88,11 @@ namespace system_report_service.Services
                     return false;
                 }
 
-                // Checks the combined path as built, relative or absolute, not the full path. No
-                // error message is set here, so the caller receives an empty string.
+                // Checks the combined path as built, relative or absolute, not the full path.
                 if (settingsFilepath.Length > 255)
                 {
                     _logger.LogError("Error while creating settings: {Key} - file path too long", key);
+                    errorMessage = $"Settings name too long: {key}";
                     return false;
                 }
 
@@ -110,6 +108,7 @@ namespace system_report_service.Services
             {
                 _logger.LogError("Error while creating settings: {Key}", key);
                 _logger.LogError(ex.Message, []);
+                errorMessage = ex.Message;
                 return false;
             }
         }
