@@ -50,7 +50,7 @@ Public Class ServerConfiguration
 
     Public Property Port As Integer Implements IServerConfiguration.Port
         Get
-            Dim idx = URL_string.IndexOf("*")
+            Dim idx = If(URL_string?.IndexOf("*"), -1)
             If idx < 0 Then
                 Return DEFAULT_PORT
             End If
@@ -81,7 +81,7 @@ Public Class ServerConfiguration
 
     Public ReadOnly Property FullURL As String
         Get
-            Return URL_string.Replace("*", GetLocalNetworkIPAddress())
+            Return URL_string?.Replace("*", GetLocalNetworkIPAddress())
         End Get
     End Property
 
@@ -100,8 +100,10 @@ Public Class ServerConfiguration
 
     Public Property LogLevel As LogLevel Implements IServerConfiguration.LogLevel
         Get
-            Dim result As LogLevel = Microsoft.Extensions.Logging.LogLevel.Error
-            [Enum].TryParse(_logLevel?.Value(Of String)(), result)
+            Dim result As LogLevel
+            If Not [Enum].TryParse(_logLevel?.Value(Of String)(), result) Then
+                result = Microsoft.Extensions.Logging.LogLevel.Error
+            End If
             Return result
         End Get
         Set
@@ -156,10 +158,10 @@ Public Class ServerConfiguration
 
     Public Sub Save()
         Try
-            ' Failures are swallowed, so callers get no sign that the settings were not written.
+            ' Failures are passed on, so callers know that the settings were not written.
             File.WriteAllText(FilePath, settings_object.ToString())
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 

@@ -35,6 +35,8 @@ Public Class ServerConfigurationTests
     Public Sub PortFallsBackToTheDefaultWithoutWildcardOrNumber()
         Assert.Equal(ServerConfiguration.DEFAULT_PORT, WithSettings("http://localhost:4711").Port)
         Assert.Equal(ServerConfiguration.DEFAULT_PORT, WithSettings("http://*:port").Port)
+        File.WriteAllText(SettingsPath, "{}")
+        Assert.Equal(ServerConfiguration.DEFAULT_PORT, New ServerConfiguration().Port)
     End Sub
 
     <Fact>
@@ -86,6 +88,14 @@ Public Class ServerConfigurationTests
 
         again.Port = 1
         Assert.Equal(4242, again.Load().Port)
+
+        File.Delete(SettingsPath)
+        Directory.CreateDirectory(SettingsPath)
+        Try
+            Assert.Throws(Of UnauthorizedAccessException)(Sub() again.Save())
+        Finally
+            Directory.Delete(SettingsPath)
+        End Try
     End Sub
 
 End Class
