@@ -18,6 +18,7 @@ Namespace System.ServiceProcess
     End Enum
 
     Public Class ServiceController
+        Inherits ComponentModel.Component
 
         Public Sub New(name As String)
             ServiceName = name

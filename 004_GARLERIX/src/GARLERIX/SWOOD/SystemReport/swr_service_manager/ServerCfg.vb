@@ -99,6 +99,10 @@ Public Class ServerCfg
         InitURLLinkValue()
 
         cms_notif_icon.SuspendLayout()
+        For Each oldItem As ToolStripItem In cms_notif_icon.Items.Cast(Of ToolStripItem).ToList()
+            oldItem.Image?.Dispose()
+            oldItem.Dispose()
+        Next
         cms_notif_icon.Items.Clear()
 
         Dim tmpItem As New ToolStripMenuItem With {
@@ -367,7 +371,7 @@ Public Class ServerCfg
             CheckToggleServer()
 
         Catch ex As Exception
-            Console.WriteLine($"{My.Resources.strErrorOccured} {ex.Message}")
+            MsgBox($"{My.Resources.strErrorOccured} {ex.Message}", vbExclamation, My.Resources.strError)
         End Try
 
     End Sub
@@ -486,6 +490,7 @@ Public Class ServerCfg
 
         ' A ServiceController keeps the status it last read, so a new one is built on each check
         ' to get the live state.
+        m_SRVController.Dispose()
         m_SRVController = New ServiceController(SERVICE_NAME)
         Return m_SRVController.Status = ServiceControllerStatus.Running
 
@@ -495,7 +500,9 @@ Public Class ServerCfg
         ' The comparison is against the service key name, exactly and case-sensitively, not the
         ' display name.
         Dim services As ServiceController() = ServiceController.GetServices()
-        Return services.Any(Function(s) s.ServiceName = SERVICE_NAME)
+        Dim exists = services.Any(Function(s) s.ServiceName = SERVICE_NAME)
+        Array.ForEach(services, Sub(s) s.Dispose())
+        Return exists
     End Function
 
     Private Sub button_restart_Click(sender As Object, e As EventArgs) Handles button_restart.Click
