@@ -30,9 +30,8 @@ namespace system_report_service.Services
                 return null;
             }
 
-            // The lookup compares file names exactly, so "a" and "a.json" both resolve to
-            // "a.json". Any other dot stays in the name: "a.txt" resolves to "a.txt.json".
-            string filename = key.EndsWith(".json") ? key : key + ".json";
+            // The lookup compares file names exactly, with the name that creation writes.
+            string filename = SettingsFileName(key);
             // Find returns a default SettingsFileInfo when nothing matches, whose Path is null, so
             // the check below covers the not-found case.
             var settingsFileInfo = settings.Find(sfi => sfi.Name == filename);
@@ -73,8 +72,7 @@ namespace system_report_service.Services
                     Directory.CreateDirectory(settingsFilderPath);
                 }
 
-                // The file is named as the lookup names it, so "a.txt" is written as "a.txt.json".
-                string settingsFilepath = Path.Combine(settingsFilderPath, key.EndsWith(".json") ? key : key + ".json");
+                string settingsFilepath = Path.Combine(settingsFilderPath, SettingsFileName(key));
                 // The separator is trimmed so this path matches the form returned by
                 // GetDirectoryName below.
                 string settingsFolderFullPath = Path.TrimEndingDirectorySeparator(Path.GetFullPath(settingsFilderPath));
@@ -112,6 +110,12 @@ namespace system_report_service.Services
                 return false;
             }
         }
+
+        /// <summary>
+        /// The file name of a settings key, for lookup and creation alike: "a" and "a.json" both
+        /// name "a.json", and any other dot stays, so "a.txt" names "a.txt.json".
+        /// </summary>
+        private static string SettingsFileName(string key) => key.EndsWith(".json") ? key : key + ".json";
 
         private IEnumerable<SettingsFileInfo> GetSettingsFilesInfoFromDirectory(string dirPath)
         {
