@@ -22,7 +22,6 @@ namespace TelvaBex
         /// </summary>
         internal _IEFIOutilEMEvents_SinkHelper()
         {
-            // Create new instance of this object.
             m_dwCookie = 0;
         }
     }
@@ -43,7 +42,6 @@ namespace TelvaBex
 
         internal _IEFIBrutEMEvents_SinkHelper()
         {
-            // Create new instance of this object.
             m_dwCookie = 0;
         }
     }
@@ -77,13 +75,10 @@ namespace TelvaBex
         /// </summary>
         [DispId(6)]
         public extern virtual int Init3Points(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint P1,
-            // Parameter 2:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint P2,
-            // Parameter 3:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint P3);
     }
@@ -100,7 +95,6 @@ namespace TelvaBex
         /// </summary>
         [DispId(1)]
         public extern virtual void InitArcEllipse(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Struct)]
             Object V);
 
@@ -111,10 +105,8 @@ namespace TelvaBex
         [DispId(2)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual EFIPLine getSegmentApproximation(
-                    // Parameter 1:
                     [In]
             double Erreur,
-                    // Parameter 2:
                     [In]
             double lmin);
 
@@ -125,10 +117,8 @@ namespace TelvaBex
         [DispId(3)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual EFIPLine getArcApproximation(
-                    // Parameter 1:
                     [In]
             double Erreur,
-                    // Parameter 2:
                     [In]
             double lmin);
 
@@ -138,22 +128,16 @@ namespace TelvaBex
         /// </summary>
         [DispId(4)]
         public extern virtual void InitArcEllipse2(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint Depart,
-            // Parameter 2:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint Fin,
-            // Parameter 3:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint Centre,
-            // Parameter 4:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint Major,
-            // Parameter 5:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint Minor,
-                    // Parameter 6:
                     [In]
             double sens);
 
@@ -190,16 +174,12 @@ namespace TelvaBex
         [DispId(7)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual EFIPLine ApproximationContournage(
-                        // Parameter 1:
                         [In]
             double Erreur,
-                        // Parameter 2:
                         [In]
             double lmin,
-                        // Parameter 3:
                         [In]
             int Type,
-                        // Parameter 4:
                         [In]
             double rayonoutil);
 
@@ -210,10 +190,8 @@ namespace TelvaBex
         [DispId(9)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual EFIPLine ApproximationCentreOutil(
-                    // Parameter 1:
                     [In]
             double Erreur,
-                    // Parameter 2:
                     [In]
             double lmin);
     }
@@ -229,27 +207,22 @@ namespace TelvaBex
         /// </summary>
         [DispId(1)]
         public extern virtual void InitArcParabole(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Struct)]
             Object V);
 
         [DispId(2)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual EFIPLine getSegmentApproximation(
-                    // Parameter 1:
                     [In]
             double Erreur,
-                    // Parameter 2:
                     [In]
             double lmin);
 
         [DispId(3)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual EFIPLine getArcApproximation(
-                    // Parameter 1:
                     [In]
             double Erreur,
-                    // Parameter 2:
                     [In]
             double lmin);
 
@@ -259,16 +232,12 @@ namespace TelvaBex
         /// </summary>
         [DispId(4)]
         public extern virtual void InitArcParabole2(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint Depart,
-            // Parameter 2:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint Fin,
-            // Parameter 3:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint Apex,
-            // Parameter 4:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint Focal);
 
@@ -300,13 +269,10 @@ namespace TelvaBex
         /// </summary>
         [DispId(4)]
         public extern virtual void Init3Points(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint P1,
-            // Parameter 2:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint P2,
-            // Parameter 3:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint P3);
 
@@ -316,7 +282,6 @@ namespace TelvaBex
         [DispId(5)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual EFIPLine Cut(
-            // Parameter 1:
             [In]
             int nb);
 
@@ -328,7 +293,6 @@ namespace TelvaBex
         /// </summary>
         [DispId(9)]
         public extern virtual Boolean InitApproximation(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
             EFIPLine PL);
 
@@ -337,13 +301,10 @@ namespace TelvaBex
         /// </summary>
         [DispId(10)]
         public extern virtual void InitNormaleCentreRayon(
-               // Parameter 1:
                [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOVecteur VN,
-               // Parameter 2:
                [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint PC,
-               // Parameter 3:
                [In]
             double R);
     }
@@ -360,7 +321,6 @@ namespace TelvaBex
     {
         [DispId(5)]
         public extern virtual void ChangeType(
-            // Parameter 1:
             [In]
             int Type);
 
@@ -378,27 +338,22 @@ namespace TelvaBex
 
         [DispId(12)]
         public extern virtual Boolean IsOn(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOPoint P);
 
         [DispId(13)]
         public extern virtual void Intersection(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.IDispatch)]
             object objet,
-            // Parameter 2:
             [In, MarshalAs(UnmanagedType.IDispatch)]
             object Collection);
         [DispId(14)]
         public extern virtual void Insere(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.IDispatch)]
             object objet);
 
         [DispId(15)]
         public extern virtual double getAngleSommet(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
              ELVENOPoint P);
 
@@ -408,7 +363,6 @@ namespace TelvaBex
 
         [DispId(18)]
         public extern virtual void Init(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Struct)]
             Object V);
 
@@ -419,13 +373,10 @@ namespace TelvaBex
         [DispId(19)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual ELVENOPoint Eval(
-            // Parameter 1:
             [In]
             double T,
-            // Parameter 2:
             [In, MarshalAs(UnmanagedType.Struct), Optional, DefaultParameterValue(0)]
             Object Tangente,
-            // Parameter 3:
             [In, MarshalAs(UnmanagedType.Struct), Optional, DefaultParameterValue(0)]
             Object DeriveSeconde);
 
@@ -438,13 +389,10 @@ namespace TelvaBex
         /// </summary>
         [DispId(21)]
         public extern virtual void Rotate(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOVecteur Axe,
-                    // Parameter 2:
                     [In]
             double alpha,
-            // Parameter 3:
             [In, MarshalAs(UnmanagedType.Struct), Optional, DefaultParameterValue(0)]
             Object PAxe);
 
@@ -457,19 +405,16 @@ namespace TelvaBex
 
         [DispId(24)]
         public extern virtual void MultMatrix(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Struct)]
             Object M);
 
         [DispId(25)]
         public extern virtual void Translate(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Struct)]
             Object T);
 
         [DispId(26)]
         public extern virtual void FacteurEchelle(
-            // Parameter 1:
             [In]
             double S);
 
@@ -478,7 +423,6 @@ namespace TelvaBex
         /// </summary>
         [DispId(27)]
         public extern virtual double Parametre(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
              ELVENOPoint P);
 
@@ -490,14 +434,12 @@ namespace TelvaBex
 
         [DispId(30)]
         public extern virtual void Transform(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Struct)]
             Object XForm);
 
         [DispId(31)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual ELVENOPoint PlusLoinDirection(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
              ELVENOVecteur Direction);
 
@@ -507,7 +449,6 @@ namespace TelvaBex
         [DispId(33)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual EFIPLine SegmenteTout(
-                // Parameter 1:
                 [In]
             double Pas);
 
@@ -517,19 +458,16 @@ namespace TelvaBex
         [DispId(34)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual EFIPLine SegmenteTournage(
-                // Parameter 1:
                 [In]
             double Erreur);
 
         [DispId(35)]
         public extern virtual Boolean IsSame(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
             ELVENOArrete Arete);
 
         [DispId(36)]
         public extern virtual void InsereParametre(
-            // Parameter 1:
             [In]
             double T);
 
@@ -539,7 +477,6 @@ namespace TelvaBex
         [DispId(37)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual ELVENOArrete Offset(
-                // Parameter 1:
                 [In]
             double decalage);
 
@@ -548,25 +485,21 @@ namespace TelvaBex
         /// </summary>
         [DispId(38)]
         public extern virtual Boolean IsPlane(
-            // Parameter 1:
             [MarshalAs(UnmanagedType.Interface)]
             ref ELVENOVecteur VN);
 
         [DispId(39)]
         public extern virtual void ProjectOnPlane(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Struct)]
             Object Plan);
 
         [DispId(40)]
         public extern virtual void Mirror(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Struct)]
             Object plane);
 
         [DispId(41)]
         public extern virtual void TransformInverse(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Struct)]
             Object XForm);
 
@@ -575,13 +508,11 @@ namespace TelvaBex
         /// declaration order of IEFIAttributList; keep these four in that order.
         /// </summary>
         public extern virtual void Set(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
             IEFIAttribut Attribut);
 
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual IEFIAttribut Get(
-            // Parameter 1:
             [In]
             int ID);
 
@@ -589,7 +520,6 @@ namespace TelvaBex
         /// Removes the attribute with the given ID.
         /// </summary>
         public extern virtual void Remove(
-            // Parameter 1:
             [In]
             int ID);
 
@@ -597,7 +527,6 @@ namespace TelvaBex
         /// Copies this edge's attributes into AttlDest.
         /// </summary>
         public extern virtual void CopieVers(
-            // Parameter 1:
             [In, MarshalAs(UnmanagedType.Interface)]
             IEFIAttributList AttlDest);
     }
