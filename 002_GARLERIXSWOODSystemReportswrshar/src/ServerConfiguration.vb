@@ -39,9 +39,7 @@ Public Class ServerConfiguration
         Get
             ' Uses the application base directory, so the file is found whatever the current
             ' working directory is.
-            Dim dir_path As String = AppDomain.CurrentDomain.BaseDirectory
-            Dim file_path As String = Path.Combine(dir_path, "appsettings.json")
-            Return file_path
+            Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "appsettings.json")
         End Get
     End Property
 
@@ -157,12 +155,8 @@ Public Class ServerConfiguration
     End Function
 
     Public Sub Save()
-        Try
-            ' Failures are passed on, so callers know that the settings were not written.
-            File.WriteAllText(FilePath, settings_object.ToString())
-        Catch ex As Exception
-            Throw
-        End Try
+        ' Failures are passed on, so callers know that the settings were not written.
+        File.WriteAllText(FilePath, settings_object.ToString())
     End Sub
 
     Private ReadOnly Property kestrel As JToken
