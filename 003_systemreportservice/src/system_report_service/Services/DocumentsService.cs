@@ -15,11 +15,7 @@ internal class DocumentsService : IDocumentsService
     {
         _logger.LogDebug("Trying to get url for document: '{ReportGUID}'", reportGUID);
 
-        string url = "";
-
-        url = ResolveDocumentPath(documentPath, reportGUID);
-
-        return url;
+        return ResolveDocumentPath(documentPath, reportGUID);
     }
 
     private string ResolveDocumentPath(string documentPath, string reportGUID)

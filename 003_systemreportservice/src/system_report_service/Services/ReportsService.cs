@@ -29,10 +29,10 @@ internal class ReportsService : IReportsService
                 return "";
             }
 
-            string? path_swr = (Directory.GetFiles(decodedString, "*.swr").ToList()
-                .Count <= 1
-                    ? (from x in Directory.GetFiles(decodedString, "*.swr").ToList() select x).FirstOrDefault()
-                    : Directory.GetFiles(decodedString, "*.swr").ToList().Find(f => f.Contains("system_report.swr"))) ??
+            string[] swrFiles = Directory.GetFiles(decodedString, "*.swr");
+            string? path_swr = (swrFiles.Length <= 1
+                    ? swrFiles.FirstOrDefault()
+                    : Array.Find(swrFiles, f => f.Contains("system_report.swr"))) ??
                 "";
 
             if (string.IsNullOrEmpty(path_swr))
@@ -86,7 +86,7 @@ internal class ReportsService : IReportsService
 
     private IEnumerable<ReportData>? GetReportsDataFromDirectory(string dirPath)
     {
-        DateTime t0 = System.DateTime.Now;
+        DateTime t0 = DateTime.Now;
 
         try
         {
@@ -96,15 +96,15 @@ internal class ReportsService : IReportsService
                 return null;
             }
 
-            List<string>? reportsFiles = Directory.GetDirectories(dirPath).SelectMany(dir => Directory.GetFiles(dir)
+            List<string> reportsFiles = Directory.GetDirectories(dirPath).SelectMany(dir => Directory.GetFiles(dir)
                 .Where(f => f.EndsWith(".swri"))).ToList();
 
-            DateTime t1 = System.DateTime.Now;
+            DateTime t1 = DateTime.Now;
 
             _logger.LogDebug("================ Get reports in {Diff} \"================ ",
                 t1 - t0);
 
-            return reportsFiles?.Select(ReportData.FromFile).ToList();
+            return reportsFiles.Select(ReportData.FromFile).ToList();
         }
         catch (Exception ex)
         {
@@ -121,14 +121,13 @@ internal class ReportsService : IReportsService
         if (!Directory.Exists(uploadDir))
             Directory.CreateDirectory(uploadDir);
 
-        string fileName = System.DateTime.Now.ToString("yyyyMMdd-HHmmss_") + projectName;
+        string fileName = DateTime.Now.ToString("yyyyMMdd-HHmmss_") + projectName;
 
         if (overwrite)
         {
             List<ReportData>? reportsToRename = GetReportsDataFromDirectory(_serverConfiguration.ReportsFolder)?
-                .ToList()?
-                .FindAll(rd => rd.Enabled && rd.Name == projectName)
-                .ToList();
+                .ToList()
+                .FindAll(rd => rd.Enabled && rd.Name == projectName);
             if (reportsToRename != null && reportsToRename.Count > 0)
             {
                 foreach (var report in reportsToRename)
@@ -139,7 +138,7 @@ internal class ReportsService : IReportsService
 
                     try
                     {
-                        System.IO.Directory.Move(prevPath, newPath);
+                        Directory.Move(prevPath, newPath);
                     }
                     catch (Exception ex)
                     {

@@ -66,16 +66,16 @@ namespace system_report_service.Services
                     return false;
                 }
 
-                string settingsFilderPath = Path.Combine(_serverConfiguration.ReportsFolder, "settings");
-                if (!Directory.Exists(settingsFilderPath))
+                string settingsFolderPath = Path.Combine(_serverConfiguration.ReportsFolder, "settings");
+                if (!Directory.Exists(settingsFolderPath))
                 {
-                    Directory.CreateDirectory(settingsFilderPath);
+                    Directory.CreateDirectory(settingsFolderPath);
                 }
 
-                string settingsFilepath = Path.Combine(settingsFilderPath, SettingsFileName(key));
+                string settingsFilepath = Path.Combine(settingsFolderPath, SettingsFileName(key));
                 // The separator is trimmed so this path matches the form returned by
                 // GetDirectoryName below.
-                string settingsFolderFullPath = Path.TrimEndingDirectorySeparator(Path.GetFullPath(settingsFilderPath));
+                string settingsFolderFullPath = Path.TrimEndingDirectorySeparator(Path.GetFullPath(settingsFolderPath));
                 string settingsFileFolderFullPath = Path.GetDirectoryName(Path.GetFullPath(settingsFilepath));
                 // Rejects keys that resolve outside the settings folder or into a subfolder, such
                 // as "../x" or "sub/x". Only a file directly inside the folder passes.
@@ -105,7 +105,7 @@ namespace system_report_service.Services
             catch (Exception ex)
             {
                 _logger.LogError("Error while creating settings: {Key}", key);
-                _logger.LogError(ex.Message, []);
+                _logger.LogError(ex.Message);
                 errorMessage = ex.Message;
                 return false;
             }
@@ -119,30 +119,22 @@ namespace system_report_service.Services
 
         private IEnumerable<SettingsFileInfo> GetSettingsFilesInfoFromDirectory(string dirPath)
         {
-            try
+            if (!Directory.Exists(dirPath))
             {
+                // The second existence check covers a create call that returns without the
+                // folder appearing.
+                Directory.CreateDirectory(dirPath);
                 if (!Directory.Exists(dirPath))
                 {
-                    // The second existence check covers a create call that returns without the
-                    // folder appearing.
-                    Directory.CreateDirectory(dirPath);
-                    if (!Directory.Exists(dirPath))
-                    {
-                        _logger.LogWarning("Settings folder not found: {DirPath}", dirPath);
-                        return null;
-                    }
+                    _logger.LogWarning("Settings folder not found: {DirPath}", dirPath);
+                    return null;
                 }
+            }
 
-                // Enumeration is lazy. The files are only read, and FromFile only runs, when the
-                // caller iterates.
-                var info = Directory.EnumerateFiles(dirPath, "*.json", SearchOption.TopDirectoryOnly)
-                                    .Select(SettingsFileInfo.FromFile);
-                return info;
-            }
-            catch (Exception)
-            {
-                throw;
-            }
+            // Enumeration is lazy. The files are only read, and FromFile only runs, when the
+            // caller iterates.
+            return Directory.EnumerateFiles(dirPath, "*.json", SearchOption.TopDirectoryOnly)
+                            .Select(SettingsFileInfo.FromFile);
         }
 
         public IEnumerable<SettingsFileInfo> GetSettingsFilesInfo()
