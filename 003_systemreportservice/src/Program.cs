@@ -21,11 +21,11 @@ internal class Program
         }
 
         ServerConfiguration serverConfiguration = new ServerConfiguration();
-        FileLoggerProvider _fileLoggerProvider = null;
+        FileLoggerProvider fileLoggerProvider = null;
 
         if (serverConfiguration.IsLogsFolderDefined())
         {
-            _fileLoggerProvider = new FileLoggerProvider(serverConfiguration.LogsFolder, serverConfiguration);
+            fileLoggerProvider = new FileLoggerProvider(serverConfiguration.LogsFolder, serverConfiguration);
         }
 
         //check if report path is set
@@ -36,13 +36,13 @@ internal class Program
 
         builder.Logging.ClearProviders();
 
-        if (builder.Environment.IsDevelopment() || _fileLoggerProvider == null)
+        if (builder.Environment.IsDevelopment() || fileLoggerProvider == null)
             builder.Logging.AddConsole();
         else
-            builder.Logging.AddProvider(_fileLoggerProvider);
+            builder.Logging.AddProvider(fileLoggerProvider);
 
-        var _envLogger = _fileLoggerProvider?.CreateLogger("ENV");
-        _envLogger?.LogInformation($"PORT: {serverConfiguration.Port}");
+        var envLogger = fileLoggerProvider?.CreateLogger("ENV");
+        envLogger?.LogInformation($"PORT: {serverConfiguration.Port}");
 
         {
             builder.Services.AddHostedService<system_report_service.Worker>();
@@ -80,7 +80,7 @@ internal class Program
         }
         catch (Exception ex)
         {
-            _envLogger?.LogError(ex.Message);
+            envLogger?.LogError(ex.Message);
         }
 
         string corsPolicy = "corsPolicy";

@@ -48,15 +48,14 @@ public class FileLogger(string path, ServerConfiguration srvConfig) : ILogger
             {
                 string formattedException = "";
                 string msg = formatter(state, exception);
-                string txtMessage = "";
 
                 if (exception != null)
                 {
                     formattedException =
-                        $"{lf}{exception.GetType()?.ToString()}: {exception.Message}{lf}{exception.StackTrace}{lf}";
+                        $"{lf}{exception.GetType()}: {exception.Message}{lf}{exception.StackTrace}{lf}";
                 }
 
-                txtMessage =
+                string txtMessage =
                 $"[{logLevel}] - {DateTime.Now} {msg}{formattedException}{lf}";
 
                 string? fileDirectory = Path.GetDirectoryName(filePath);
@@ -72,7 +71,7 @@ public class FileLogger(string path, ServerConfiguration srvConfig) : ILogger
     {
         string filePath = Path.Combine(directoryPath, DateTime.Now.ToString("yyyy-MM-dd") + ".log");
 
-        filePath = CheckFileSize(directoryPath, filePath, 1024 * 1);
+        filePath = CheckFileSize(directoryPath, filePath, 1024);
 
         return filePath;
     }
@@ -83,7 +82,7 @@ public class FileLogger(string path, ServerConfiguration srvConfig) : ILogger
         {
             filePath = Path.Combine(directoryPath, DateTime.Now.ToString("yyyy-MM-dd") + "_" + fileIncrement + ".log");
 
-            filePath = CheckFileSize(directoryPath, filePath, max_filesize_KB, (fileIncrement + 1));
+            filePath = CheckFileSize(directoryPath, filePath, max_filesize_KB, fileIncrement + 1);
         }
         return filePath;
     }
