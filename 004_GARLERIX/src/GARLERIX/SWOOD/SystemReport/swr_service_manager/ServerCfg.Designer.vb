@@ -50,7 +50,7 @@ Partial Class ServerCfg
         Me.notif_icon = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.cms_notif_icon = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ToolTipMgr = New System.Windows.Forms.ToolTip(Me.components)
-        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.timer_status = New System.Windows.Forms.Timer(Me.components)
         Me.logs_gb = New System.Windows.Forms.GroupBox()
         Me.btn_toggle_logs_panel = New System.Windows.Forms.Button()
         CType(Me.value_port, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -317,9 +317,9 @@ Partial Class ServerCfg
         Me.cms_notif_icon.Name = "cms_notif_icon"
         Me.cms_notif_icon.Size = New System.Drawing.Size(61, 4)
         '
-        'Timer1
+        'timer_status
         '
-        Me.Timer1.Interval = 5000
+        Me.timer_status.Interval = 5000
         '
         'logs_gb
         '
@@ -412,7 +412,7 @@ Partial Class ServerCfg
     Friend WithEvents tsmi_help As ToolStripMenuItem
     Friend WithEvents ToolTipMgr As ToolTip
     Friend WithEvents tsb_save As ToolStripButton
-    Friend WithEvents Timer1 As Timer
+    Friend WithEvents timer_status As Timer
     Friend WithEvents logs_gb As GroupBox
     Friend WithEvents btn_toggle_logs_panel As Button
 End Class

@@ -35,7 +35,7 @@ Public Class ServerCfg
         LogLevels = GetLogLevels()
 
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
-        m_server_config = New GARLERIX.SWOOD.SystemReport.swr_shared_lib.ServerConfiguration
+        m_server_config = New ServerConfiguration
         ' Read before the combo box is bound, because the combo box's SelectedIndexChanged handler
         ' writes the selection back into the configuration. SetComboBoxLogLevel then restores this
         ' saved level.
@@ -515,10 +515,6 @@ Public Class ServerCfg
         Me.StartServer()
     End Sub
 
-    Private Sub tsb_save_Click(sender As Object, e As EventArgs)
-        Save()
-    End Sub
-
     Private Sub value_port_ValueChanged(sender As Object, e As EventArgs) Handles value_port.ValueChanged
         ' The designer sets Value to 36000 inside InitializeComponent, which raises this event
         ' before the configuration object exists, so the Nothing check is required.
@@ -588,11 +584,11 @@ Public Class ServerCfg
 
     End Sub
 
-    Private Sub tsb_save_Click_1(sender As Object, e As EventArgs) Handles tsb_save.Click
+    Private Sub tsb_save_Click(sender As Object, e As EventArgs) Handles tsb_save.Click
         Save()
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+    Private Sub timer_status_Tick(sender As Object, e As EventArgs) Handles timer_status.Tick
         CheckToggleServer()
     End Sub
 
@@ -600,10 +596,10 @@ Public Class ServerCfg
         If Visible Then
             ' While the form is visible the status is polled every 2000 ms, replacing the
             ' designer's 5000. Polling stops when the form is hidden.
-            Timer1.Interval = 2000
-            Timer1.Start()
+            timer_status.Interval = 2000
+            timer_status.Start()
         Else
-            Timer1.Stop()
+            timer_status.Stop()
         End If
     End Sub
 
