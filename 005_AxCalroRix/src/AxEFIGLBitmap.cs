@@ -30,7 +30,7 @@ namespace AxCalroRix
 				{	
 						throw new AxHost.InvalidActiveXStateException("Picture", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
-				return (object) ocx.Picture;
+				return ocx.Picture;
 			}
 			set
 			{	
@@ -38,7 +38,7 @@ namespace AxCalroRix
 				{	
 						throw new AxHost.InvalidActiveXStateException("Picture", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.Picture = (object) value;
+				ocx.Picture = value;
 			}
 		}
 
@@ -59,7 +59,7 @@ namespace AxCalroRix
 				{	
 						throw new AxHost.InvalidActiveXStateException("Transparent", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.Transparent = (bool) value;
+				ocx.Transparent = value;
 			}
 		}
 
@@ -80,7 +80,7 @@ namespace AxCalroRix
 				{
 						throw new AxHost.InvalidActiveXStateException("Priorite", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.Priorite = (int) value;
+				ocx.Priorite = value;
 			}
 		}
 
@@ -160,8 +160,7 @@ namespace AxCalroRix
 			{
 					throw new AxHost.InvalidActiveXStateException("Copie", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			object ret = (object) ocx.Copie();
-			return ret;
+			return ocx.Copie();
 		}
 
 		/// <summary>

@@ -40,7 +40,7 @@ namespace AxCalroRix
 				{
 						throw new AxHost.InvalidActiveXStateException("Priorite", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.Priorite = (int) value;
+				ocx.Priorite = value;
 			}
 		}
 
@@ -64,7 +64,7 @@ namespace AxCalroRix
 				{	
 						throw new AxHost.InvalidActiveXStateException("Texte", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.Texte = (string) value;
+				ocx.Texte = value;
 			}
 		}
 
@@ -85,7 +85,7 @@ namespace AxCalroRix
 				{
 						throw new AxHost.InvalidActiveXStateException("HauteurPixels", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.HauteurPixels = (int) value;
+				ocx.HauteurPixels = value;
 			}
 		}
 
@@ -109,7 +109,7 @@ namespace AxCalroRix
 				{
 						throw new AxHost.InvalidActiveXStateException("NomSelection", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.NomSelection = (int) value;
+				ocx.NomSelection = value;
 			}
 		}
 
@@ -130,7 +130,7 @@ namespace AxCalroRix
 				{
 						throw new AxHost.InvalidActiveXStateException("TypeSelection", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.TypeSelection = (int) value;
+				ocx.TypeSelection = value;
 			}
 		}
 
@@ -155,7 +155,7 @@ namespace AxCalroRix
 				{	
 						throw new AxHost.InvalidActiveXStateException("PushTypeSelection", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.PushTypeSelection = (bool) value;
+				ocx.PushTypeSelection = value;
 			}
 		}
 
@@ -176,7 +176,7 @@ namespace AxCalroRix
 				{	
 						throw new AxHost.InvalidActiveXStateException("ToujoursLisible", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.ToujoursLisible = (bool) value;
+				ocx.ToujoursLisible = value;
 			}
 		}
 
@@ -201,7 +201,7 @@ namespace AxCalroRix
 				{
 						throw new AxHost.InvalidActiveXStateException("TypeCotation", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.TypeCotation = (int) value;
+				ocx.TypeCotation = value;
 			}
 		}
 
@@ -225,7 +225,7 @@ namespace AxCalroRix
 				{	
 						throw new AxHost.InvalidActiveXStateException("DecalageCotation", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.DecalageCotation = (double) value;
+				ocx.DecalageCotation = value;
 			}
 		}
 
@@ -246,7 +246,7 @@ namespace AxCalroRix
 				{
 						throw new AxHost.InvalidActiveXStateException("DecalageTexteCotationPX", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.DecalageTexteCotationPX = (int) value;
+				ocx.DecalageTexteCotationPX = value;
 			}
 		}
 
@@ -267,7 +267,7 @@ namespace AxCalroRix
 				{
 						throw new AxHost.InvalidActiveXStateException("AjoutCotationPX", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.AjoutCotationPX = (int) value;
+				ocx.AjoutCotationPX = value;
 			}
 		}
 
@@ -288,7 +288,7 @@ namespace AxCalroRix
 				{
 						throw new AxHost.InvalidActiveXStateException("LongueurFlecheCotationPX", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.LongueurFlecheCotationPX = (int) value;
+				ocx.LongueurFlecheCotationPX = value;
 			}
 		}
 
@@ -313,7 +313,7 @@ namespace AxCalroRix
 				{	
 						throw new AxHost.InvalidActiveXStateException("Value", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.Value = (double) value;
+				ocx.Value = value;
 			}
 		}
 
@@ -334,7 +334,7 @@ namespace AxCalroRix
 				{	
 						throw new AxHost.InvalidActiveXStateException("IsNumeric", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.IsNumeric = (bool) value;
+				ocx.IsNumeric = value;
 			}
 		}
 
@@ -355,7 +355,7 @@ namespace AxCalroRix
 				{	
 						throw new AxHost.InvalidActiveXStateException("UseNumericSize", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.UseNumericSize = (bool) value;
+				ocx.UseNumericSize = value;
 			}
 		}
 
@@ -415,8 +415,7 @@ namespace AxCalroRix
 			{
 					throw new AxHost.InvalidActiveXStateException("GetPixelRect", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			object ret = (object) ocx.GetPixelRect();
-			return ret;
+			return ocx.GetPixelRect();
 		}
 
 		/// <summary>
@@ -429,8 +428,7 @@ namespace AxCalroRix
 			{
 					throw new AxHost.InvalidActiveXStateException("Copie", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			object ret = (object) ocx.Copie();
-			return ret;
+			return ocx.Copie();
 		}
 		/// <summary>
 		/// Exceptions from GetOcx or the cast are swallowed. ocx then stays null and the first

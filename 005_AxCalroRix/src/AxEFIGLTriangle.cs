@@ -44,7 +44,7 @@ namespace AxCalroRix
 				{
 						throw new AxHost.InvalidActiveXStateException("Priority", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.Priority = (int) value;
+				ocx.Priority = value;
 			}
 		}
 

@@ -1,7 +1,6 @@
 using System.Windows.Forms;
 using System.Runtime.InteropServices;
 using CalroRix;
-using AxCalroRix;
 
 namespace AxCalroRix
 {

@@ -91,8 +91,7 @@ namespace AxCalroRix
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CreateContexte", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.CreateContexte(w, h);
-            return returnValue;
+            return this.ocx.CreateContexte(w, h);
         }
         /// <summary>
         /// All conversions take a temporary bitmap path along with the target file, so that path
@@ -321,8 +320,7 @@ namespace AxCalroRix
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CreateContext", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.CreateContext(w, h);
-            return returnValue;
+            return this.ocx.CreateContext(w, h);
         }
         public virtual void CreateJPG(string tempBMPFile, string jPGFile, int jPEGQuality) {
             if ((this.ocx == null)) {

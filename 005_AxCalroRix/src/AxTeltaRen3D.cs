@@ -871,10 +871,7 @@ namespace AxCalroRix
             {
                 throw new AxHost.InvalidActiveXStateException("Count", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            // The cast only gives the COM return value a type, and the value is unchanged.
-            int retVal = ((int)(this.ocx.Count()));
-
-            return retVal;
+            return this.ocx.Count();
         }
 
         public virtual void EditAmbiantLight()
@@ -892,10 +889,7 @@ namespace AxCalroRix
             {
                 throw new AxHost.InvalidActiveXStateException("getWindowScale", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            // The cast only gives the COM return value a type, and the value is unchanged.
-            double retVal = ((double)(this.ocx.getWindowScale()));
-
-            return retVal;
+            return this.ocx.getWindowScale();
         }
 
         public virtual void VueTournage(double surplus)
@@ -939,9 +933,7 @@ namespace AxCalroRix
             {
                 throw new AxHost.InvalidActiveXStateException("getPixelPlanIntersection", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object retVal = ((object)(this.ocx.getPixelPlanIntersection(x, y, plan)));
-
-            return retVal;
+            return this.ocx.getPixelPlanIntersection(x, y, plan);
         }
 
         public virtual void setCursorPos(double x, double y, double z)
@@ -972,9 +964,7 @@ namespace AxCalroRix
             {
                 throw new AxHost.InvalidActiveXStateException("getSelectionUnderMouse", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object retVal = ((object)(this.ocx.getSelectionUnderMouse(x, y)));
-
-            return retVal;
+            return this.ocx.getSelectionUnderMouse(x, y);
         }
 
         public virtual void RemoveAllSelection()
